@@ -36,10 +36,15 @@ Public Class A
     End Sub
 
     Private Sub SaveToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveToolStripMenuItem.Click
+        ' A cell still being edited has not yet reached ReadData.
+        DGV.EndEdit()
+        FMDGV.EndEdit()
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then File_Save(SaveFileDialog1.FileName)
     End Sub
 
     Private Sub ReadToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ReadToolStripMenuItem.Click, WriteToolStripMenuItem.Click
+        DGV.EndEdit()
+        FMDGV.EndEdit()
         ReadOrWrite = If(sender Is ReadToolStripMenuItem, "Read", "Write")
         ' Closing disposes a shown AFRW, so the next one starts with its bar at 0.
         AFRW.Close()

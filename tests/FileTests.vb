@@ -21,19 +21,10 @@ Public Class FileTests
         File.Delete(Name)
     End Sub
 
-    ' File_Open's message, shown in AFmsg; a timer on the dialog's loop reads and closes it.
+    ' File_Open's message; the window's data stays as it was.
     Private Shared Function Refused(Name As String) As String
-        Dim Message As String = Nothing
         Dim Before = ReadData.Clone()
-        Using T As New Timer With {.Interval = 50}
-            AddHandler T.Tick, Sub()
-                                   If Not Forms.AFmsg.Visible Then Exit Sub
-                                   Message = Forms.AFmsg.Label1.Text.Trim()
-                                   Forms.AFmsg.Close()
-                               End Sub
-            T.Start()
-            Assert.False(File_Open(Name))
-        End Using
+        Dim Message = DialogOf(Sub() Assert.False(File_Open(Name)))
         Assert.Equal(Before, ReadData)
         Return Message
     End Function

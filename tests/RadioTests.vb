@@ -81,4 +81,29 @@ Public Class RadioTests
         Assert.False(Connect("654321"))
         Assert.False(Connect(""))
     End Sub
+
+    ' Read from the menu and AFRW's button, as a user runs it, with no line at the port, then with a
+    ' line that nothing answers, after a run that left Runcode True.
+    <Fact>
+    Public Sub No_line_opens_Acom_and_no_answer_fails_to_connect()
+        MainForm()
+        COMclose()
+        Dim Read = Sub()
+                       Forms.A.ReadToolStripMenuItem.PerformClick()
+                       Forms.AFRW.Button1.PerformClick()
+                   End Sub
+        Dim Silent = Path.Combine(Path.GetTempPath(), "Analog1-silent")
+        File.Delete(Silent)
+        Forms.A.SerialPort1.PortName = Silent
+        Assert.Equal("Acom", DialogOf(Read))
+        Using Line = Process.Start("socat", "pty,raw,echo=0,link=" & Silent & " pty,raw,echo=0")
+            Do Until File.Exists(Silent)
+                Threading.Thread.Sleep(50)
+            Loop
+            Runcode = True
+            Assert.Equal(LangStr(1417), DialogOf(Read))
+            Line.Kill()
+        End Using
+        File.Delete(Silent)
+    End Sub
 End Class

@@ -18,6 +18,28 @@ Module Window
     End Function
 
     ''' <summary>
+    ''' Runs Job and returns what its modal dialog showed: AFmsg's message, or "Acom" for the port
+    ''' dialog. A timer on the dialog's own loop reads and closes it.
+    ''' </summary>
+    Friend Function DialogOf(Job As Action) As String
+        Dim Shown As String = Nothing
+        Using T As New Timer With {.Interval = 50}
+            AddHandler T.Tick, Sub()
+                                   If Forms.AFmsg.Visible Then
+                                       Shown = Forms.AFmsg.Label1.Text.Trim()
+                                       Forms.AFmsg.Close()
+                                   ElseIf Forms.Acom.Visible Then
+                                       Shown = "Acom"
+                                       Forms.Acom.Close()
+                                   End If
+                               End Sub
+            T.Start()
+            Job()
+        End Using
+        Return Shown
+    End Function
+
+    ''' <summary>
     ''' Sets the bytes of data row L from byte P on.
     ''' </summary>
     Friend Sub Put(L As Integer, P As Integer, ParamArray B() As Integer)
