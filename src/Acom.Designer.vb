@@ -43,7 +43,7 @@ Partial Class Acom
         Me.GroupBox1.Controls.Add(Me.RadioButton8)
         Me.GroupBox1.Location = New Point(12, 12)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New Size(200, 120)
+        Me.GroupBox1.Size = New Size(226, 120)
         Me.GroupBox1.Text = "Port"
         '
         'RadioButton1
@@ -77,35 +77,35 @@ Partial Class Acom
         'RadioButton5
         '
         Me.RadioButton5.AutoSize = True
-        Me.RadioButton5.Location = New Point(107, 20)
+        Me.RadioButton5.Location = New Point(120, 20)
         Me.RadioButton5.Name = "RadioButton5"
         Me.RadioButton5.Text = "COM5"
         '
         'RadioButton6
         '
         Me.RadioButton6.AutoSize = True
-        Me.RadioButton6.Location = New Point(107, 44)
+        Me.RadioButton6.Location = New Point(120, 44)
         Me.RadioButton6.Name = "RadioButton6"
         Me.RadioButton6.Text = "COM6"
         '
         'RadioButton7
         '
         Me.RadioButton7.AutoSize = True
-        Me.RadioButton7.Location = New Point(107, 68)
+        Me.RadioButton7.Location = New Point(120, 68)
         Me.RadioButton7.Name = "RadioButton7"
         Me.RadioButton7.Text = "COM7"
         '
         'RadioButton8
         '
         Me.RadioButton8.AutoSize = True
-        Me.RadioButton8.Location = New Point(107, 92)
+        Me.RadioButton8.Location = New Point(120, 92)
         Me.RadioButton8.Name = "RadioButton8"
         Me.RadioButton8.Text = "COM8"
         '
         'Button1
         '
         Me.Button1.DialogResult = DialogResult.OK
-        Me.Button1.Location = New Point(75, 140)
+        Me.Button1.Location = New Point(88, 140)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New Size(75, 23)
         Me.Button1.Text = "OK"
@@ -115,7 +115,7 @@ Partial Class Acom
         Me.AcceptButton = Me.Button1
         Me.AutoScaleDimensions = New SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = AutoScaleMode.Font
-        Me.ClientSize = New Size(224, 175)
+        Me.ClientSize = New Size(250, 175)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.Button1)
         Me.FormBorderStyle = FormBorderStyle.FixedDialog

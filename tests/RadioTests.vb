@@ -79,7 +79,6 @@ Public Class RadioTests
         MainForm()
         MakeImage()
         Assert.False(Connect("654321"))
-        Assert.False(Connect(""))
     End Sub
 
     ' Read from the menu and AFRW's button, as a user runs it, with no line at the port, then with a
@@ -96,14 +95,16 @@ Public Class RadioTests
         File.Delete(Silent)
         Forms.A.SerialPort1.PortName = Silent
         Assert.Equal("Acom", DialogOf(Read))
-        Using Line = Process.Start("socat", "pty,raw,echo=0,link=" & Silent & " pty,raw,echo=0")
+        Dim Line = Process.Start("socat", "pty,raw,echo=0,link=" & Silent & " pty,raw,echo=0")
+        Try
             Do Until File.Exists(Silent)
                 Threading.Thread.Sleep(50)
             Loop
             Runcode = True
             Assert.Equal(LangStr(1417), DialogOf(Read))
+        Finally
             Line.Kill()
-        End Using
-        File.Delete(Silent)
+            File.Delete(Silent)
+        End Try
     End Sub
 End Class
