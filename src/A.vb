@@ -62,6 +62,7 @@ Public Class A
         Select Case e.ColumnIndex
             Case 1, 3
                 FreqToData(L, "" & DGV(1, e.RowIndex).Value, "" & DGV(3, e.RowIndex).Value)
+                If e.ColumnIndex = 1 Then ReadToLoad()
             Case 2, 4
                 ToneToData(L, e.ColumnIndex \ 2 - 1, S)
             Case 5 To 11

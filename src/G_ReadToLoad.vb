@@ -14,6 +14,7 @@ Module G_ReadToLoad
         Dim NBW, BCL, RXCDCS, TXCDCS As String
         Dim DataNum As Byte
         With A
+            .ComboBox14.Items.Clear()
             For ChanTagss = 0 To A.DGV.Rows.Count - 1
                 ' Grid row n maps to data row n + 4, so grid row 0 reads row 4 and grid row 9
                 ' reads row 13.

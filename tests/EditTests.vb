@@ -80,4 +80,16 @@ Public Class EditTests
         ReadToLoad()
         Assert.True(F.DGV(12, 16).ReadOnly)
     End Sub
+
+    <Fact>
+    Public Sub RX_typed_into_an_empty_row_opens_it_and_the_channel_list_names_it_once()
+        Dim F = MainForm()
+        ReadToLoad()
+        F.DGV(1, 6).Value = "150.5"
+        Assert.False(F.DGV(2, 6).ReadOnly)
+        Assert.Equal("OFF", F.DGV(2, 6).Value)
+        Assert.Equal({"10,13"}, Changed(Sub() F.DGV(2, 6).Value = "88.5"))
+        ReadToLoad()
+        Assert.Equal({7}, F.ComboBox14.Items.Cast(Of Integer)())
+    End Sub
 End Class
