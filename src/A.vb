@@ -61,7 +61,7 @@ Public Class A
         Dim S As String = "" & DGV(e.ColumnIndex, e.RowIndex).Value
         Select Case e.ColumnIndex
             Case 1, 3
-                FreqToData(L, "" & DGV(1, e.RowIndex).Value, "" & DGV(3, e.RowIndex).Value)
+                FreqToData(L, Convert.ToString(DGV(1, e.RowIndex).Value, Globalization.CultureInfo.InvariantCulture), Convert.ToString(DGV(3, e.RowIndex).Value, Globalization.CultureInfo.InvariantCulture))
                 If e.ColumnIndex = 1 Then ReadToLoad()
             Case 2, 4
                 ToneToData(L, e.ColumnIndex \ 2 - 1, S)

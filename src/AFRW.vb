@@ -5,8 +5,6 @@ Public Class AFRW
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Button1.Enabled = False
-        ' Connect1 returns Runcode, which a timeout leaves as the last run set it: each run starts unconnected.
-        Runcode = False
         Read_Comport(ReadOrWrite = "Read")
     End Sub
 End Class

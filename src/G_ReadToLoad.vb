@@ -288,7 +288,7 @@ GGG:
                     Next
                 End If
 
-                .TextBox5.Text = Format((Val(HEXssF) / 100000), "N5")
+                .TextBox5.Text = (Val(HEXssF) / 100000).ToString("N5", Globalization.CultureInfo.InvariantCulture)
             End If
             If HEXssM = "FFFFFFFF" Or (HEXssM = HEXssF) Then
                 .TextBox6.Text = Nothing
@@ -304,8 +304,8 @@ GGG:
                     Case 2
                         HEXssM = CInt(HEXssF) + CInt(HEXssM)
                 End Select
-                ' "N5" gives five decimals, so 146.525 shows as "146.52500".
-                .TextBox6.Text = Format((Val(HEXssM) / 100000), "N5")
+                ' "N5" gives five decimals, so 146.525 shows as "146.52500", with the "." that Val reads.
+                .TextBox6.Text = (Val(HEXssM) / 100000).ToString("N5", Globalization.CultureInfo.InvariantCulture)
             End If
 GG:
 
@@ -313,7 +313,7 @@ GG:
             ' An empty row 3 gets defaults. TextBox6 copies TextBox5, so ComboBox18 is still
             ' decoded from byte 14 below.
             If .TextBox5.Text = Nothing Then
-                .TextBox5.Text = Format(RXFQMin, "N5")
+                .TextBox5.Text = RXFQMin.ToString("N5", Globalization.CultureInfo.InvariantCulture)
                 .ComboBox17.Text = LangStr(1414)
 
                 .TextBox6.Text = .TextBox5.Text
@@ -343,9 +343,8 @@ GG:
             .ComboBox21.Text = .ComboBox21.Items(((DataNum And 32) / 32))
             .ComboBox22.Text = .ComboBox22.Items(((DataNum And 4) / 4))
             .ComboBox23.Text = .ComboBox23.Items(((DataNum And 128) / 128))
-            ' Byte 16 is used directly as the index and has no Catch, so a value past the item
-            ' count throws out of ReadToLoad.
-            .ComboBox24.Text = .ComboBox24.Items(ReadData(&H3, 16))
+            ' ReadDataCheckB resets a byte 16 past the last item, such as an empty row's &HFF, to 0.
+            .ComboBox24.Text = .ComboBox24.Items(ReadDataCheckB(&H3, 16, .ComboBox24.Items.Count - 1))
             .ComboBox25.Text = .ComboBox25.Items(((ReadData(3, 12) And 8) / 8))
         End With
 

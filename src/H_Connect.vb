@@ -5,9 +5,10 @@ Module H_Connect
 
         If Not SCsend1(TX1, 7, RwLatency, RWCycles, 1, "06") Then
             Runss = "握手命令失败 <" & RRss
+            Runcode = False
         End If
 
-        ' This returns Runcode, not the SCsend1 result; a failure here only sets Runss.
+        ' SCsend1 sets Runcode True when the radio answers 06.
         Return Runcode
     End Function
 End Module

@@ -1,10 +1,12 @@
 Module H_SendStart
 
     ''' <summary>
-    ''' The three exchanges must run in order. The first failure jumps to AAAA without touching
-    ''' Runcode or PassWordFlag.
+    ''' The three exchanges must run in order. The first failure jumps to AAAA and returns False
+    ''' with PassWordFlag False.
     ''' </summary>
     Function SendStart1() As Boolean
+        Runcode = False
+        PassWordFlag = False
         Try
 
             If Not SCsend1(TX2, 1, RwLatency, RWCycles, 8, "4B") Then

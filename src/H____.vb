@@ -23,7 +23,7 @@ Module H_读写频
             ' ChecksumL is always True, so this Case passes a correct password on.
             Case ChecksumL
             Case False
-                MsgBox(LangStr(1422), MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.YesNo)
+                MsgBox(LangStr(1422))
                 AFRW.Close()
                 A.SerialPort1.Close()
                 AFRW.Button1.Enabled = True
@@ -77,6 +77,8 @@ Module H_读写频
 
             ' Any exception reports the same message as a failed write.
             MMsgBox.FormMsgBox(ProgName, 2, LangStr(1421), 300, 160)
+            A.SerialPort1.Close()
+            AFRW.Button1.Enabled = True
         End Try
 D7:
         If Not PASSSC Then

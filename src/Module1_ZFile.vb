@@ -6,29 +6,31 @@ Module Module1_ZFile
     Public StrRead(1000) As String
 
     ''' <summary>
-    ''' Reads every line of the file into D and leaves N as the line count. Returns False only when
-    ''' the file is not found; a read error part-way still returns True.
+    ''' Reads every line of the file into D and leaves N as the line count. Returns False when the
+    ''' file is not found or cannot be read, or holds more lines than D.
     ''' </summary>
     Public Function DAT_Load(ByVal FileName As String, ByVal D() As String, ByRef N As Integer, ByVal Disp As Boolean, ByVal Savecode As Boolean) As Boolean
         Dim L, L1, L2, s As String
         Try
             If Dir(FileName) = Nothing Then Return False
-            Dim objReader1 As New System.IO.StreamReader(FileName)
-            N = 0
-            Do
-                Tnow9 = My.Computer.Clock.TickCount
-                D(N) = objReader1.ReadLine()
-                Try
-                Catch ex As Exception
+            Using objReader1 As New System.IO.StreamReader(FileName)
+                N = 0
+                Do
+                    Tnow9 = My.Computer.Clock.TickCount
+                    D(N) = objReader1.ReadLine()
+                    Try
+                    Catch ex As Exception
 
-                End Try
-                N = N + 1
-            Loop Until D(N - 1) Is Nothing
-            objReader1.Close()
+                    End Try
+                    N = N + 1
+                Loop Until D(N - 1) Is Nothing
+                objReader1.Close()
+            End Using
             ' The loop also stores and counts the Nothing that marks end of file. For example, a
             ' 3-line file leaves N at 4 before this line and 3 after it.
             N = N - 1
         Catch ex As Exception
+            Return False
         End Try
 
         Return True

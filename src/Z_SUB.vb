@@ -1032,9 +1032,9 @@ Module Z_SUB
         If Val(s) = 431 Then Return Nothing
 
         ' This reverses the stored value. For example 337 gives (337 + 650) / 10 = 98.7. "N1"
-        ' always shows one decimal and uses the current culture's decimal separator.
+        ' always shows one decimal, with the "." that FMFreqToData's Val reads.
         C = CInt(Val(s) + 650) / 10
-        s = Format(C, "N1")
+        s = C.ToString("N1", Globalization.CultureInfo.InvariantCulture)
 
         Return s
     End Function

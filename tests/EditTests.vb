@@ -92,4 +92,23 @@ Public Class EditTests
         ReadToLoad()
         Assert.Equal({7}, F.ComboBox14.Items.Cast(Of Integer)())
     End Sub
+
+    ' Where "," is the decimal separator, what the window shows still writes back unchanged.
+    <Fact>
+    Public Sub Shown_frequencies_write_back_unchanged_under_a_comma_culture()
+        Dim F = MainForm()
+        Dim Culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Put(3, 4, 0, &H25, &H65, &H14, 0, 0, 6, 0)
+            Put(4, 4, 0, &H25, &H65, &H14, 0, 0, 6, 0)
+            Put(142, 6, 1, 81)
+            ReadToLoad()
+            Assert.Empty(Changed(Sub() FMFreqToData(9, F.FMDGV(1, 9).Value)))
+            Assert.Equal({"3,10"}, Changed(Sub() F.TextBox6.Text = "147.525"))
+            Assert.Equal({"4,10"}, Changed(Sub() F.DGV(3, 0).Value = 147.525))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+        End Try
+    End Sub
 End Class

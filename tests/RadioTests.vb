@@ -82,7 +82,7 @@ Public Class RadioTests
     End Sub
 
     ' Read from the menu and AFRW's button, as a user runs it, with no line at the port, then with a
-    ' line that nothing answers, after a run that left Runcode True.
+    ' line that nothing answers, after a run that left Runcode and PassWordFlag True.
     <Fact>
     Public Sub No_line_opens_Acom_and_no_answer_fails_to_connect()
         MainForm()
@@ -102,6 +102,9 @@ Public Class RadioTests
             Loop
             Runcode = True
             Assert.Equal(LangStr(1417), DialogOf(Read))
+            PassWordFlag = True
+            Assert.False(SendStart1())
+            Assert.False(PassWordFlag)
         Finally
             Line.Kill()
             File.Delete(Silent)

@@ -8,7 +8,11 @@ Public Class ReadToLoadTests
         Put(4, 4, &HFF, &HFF, &HFF, &HFF)
         Put(5, 4, 0, 0, 0, 0)
         Put(6, 4, 0, &H25, &H65, &H14, &HFF, &HFF, &HFF, &HFF)
+        ' An empty single channel, byte 16 (Step) &HFF too, shows its defaults.
+        Put(3, 4, &HFF, &HFF, &HFF, &HFF, &HFF, &HFF, &HFF, &HFF, &HFF, &HFF, &HFF, &HFF, &HFF)
         ReadToLoad()
+        Assert.False(Forminit)
+        Assert.Equal({"5K", "65.0"}, {F.ComboBox24.Text, F.FMDGV(1, 31).Value})
         For N = 0 To 1
             Assert.Null(F.DGV(1, N).Value)
             Assert.Null(F.DGV(12, N).Value)
