@@ -7,7 +7,7 @@ Module Module1_ZFile
 
     ''' <summary>
     ''' Reads every line of the file into D and leaves N as the line count. Returns False when the
-    ''' file is not found or cannot be read, or holds more lines than D.
+    ''' file is not found or cannot be read, or has too many lines for D.
     ''' </summary>
     Public Function DAT_Load(ByVal FileName As String, ByVal D() As String, ByRef N As Integer, ByVal Disp As Boolean, ByVal Savecode As Boolean) As Boolean
         Dim L, L1, L2, s As String
