@@ -16,7 +16,7 @@ Module SC
     Public TnowRW As Long
     Public WWss, RRss, Runss As String
 End Module
-Module SC__Send
+Module SC_Send
     ''' <summary>
     ''' 数据发送处理
     ''' </summary>
