@@ -6,12 +6,10 @@ Option Explicit On
 Module G_ReadToLoad
     Public ReadBeginL As Boolean = False
     Public Sub ReadToLoad()
-        Dim RowsMax As Integer = A.DGV.Columns.Count
         ' Forminit stays True for the whole load and is cleared only at the end.
         Forminit = True
-        Dim ChanTagss, UHFMHZ, RxCTCSSh, I, colIndex As Integer
+        Dim ChanTagss, UHFMHZ, I, colIndex As Integer
         Dim HEXssF, HEXssM As String
-        Dim NBW, BCL, RXCDCS, TXCDCS As String
         Dim DataNum As Byte
         With A
             .ComboBox14.Items.Clear()
@@ -361,10 +359,7 @@ GG:
 
 
         For I = 0 To A.FMDGV.Rows.Count - 1
-
-            Dim stiring = DataToFMFreq(I)
-            A.FMDGV.Item(1, I).Value = stiring
-
+            A.FMDGV.Item(1, I).Value = DataToFMFreq(I)
         Next
         Forminit = False
 

@@ -51,12 +51,9 @@ Module H_MIMA
     ''' same value as an unused slot.
     ''' </summary>
     Public Function MCodeWRITE(SS As String) As Integer
-        Dim STemp As String
         Dim ByteTemp As Byte
 
-        STemp = SS
-
-        Select Case STemp
+        Select Case SS
             Case "0"
                 ByteTemp = &HB
             Case "1"

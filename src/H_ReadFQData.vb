@@ -1,8 +1,6 @@
 Module H_ReadFQData
     Function ReadFQData(A As Integer, B As Integer) As Boolean
 
-        Dim TXSTA(3) As Byte
-        Dim RX(0) As Byte
         Dim CS As Integer
         Dim addr As Integer
         Dim ADD1 As Integer

@@ -12,7 +12,6 @@ Module MMsgBox
     Public Function FormMsgBox(Title As String, Style As Integer, str As String,
                Mwidth As Integer, Mheight As Integer) As Integer
 
-        Dim ErrMessage As String
         Dim Tcost As Double
 
         FormMsgBoxbutton1 = 0
@@ -56,7 +55,6 @@ Module MMsgBox
                     .BNyes.Top = 88
                     .BNyes.Left = 85
 
-                    ErrMessage = LangStr(1001)
                     .BNyes.Text = LangStr(1001)
                     .BNno.Text = LangStr(1002)
                     .Label1.Text = "         " & str
@@ -72,7 +70,6 @@ Module MMsgBox
                     .BNyes.Top = 88
                     .BNyes.Left = 85
 
-                    ErrMessage = LangStr(1001)
                     .BNyes.Text = LangStr(1001)
                     .BNno.Text = LangStr(1002)
                     .Label1.Text = "         " & str

@@ -58,8 +58,7 @@ Module Module1_UartAgreememt
         Dim S(6) As String
         Dim SS(6), a As String
         For I = 0 To 6
-            S(I) = "PROGRAM"
-            S(I) = Mid(S(I), I + 1, 1)
+            S(I) = Mid("PROGRAM", I + 1, 1)
         Next
         SS(0) = Hex(Asc(S(0)))
         SS(1) = Hex(Asc(S(1)))
@@ -70,11 +69,8 @@ Module Module1_UartAgreememt
         SS(5) = Hex(Asc(S(5)))
         SS(6) = Hex(Asc(S(6)))
 
-        Dim b(2543), DATA, c, d, e As String
-
         ' Command 1 is byte 02 followed by the seven character codes of "PROGRAM".
-        b(0) = Trim("02" & Space(1) & SS(0) & Space(1) & SS(1) & Space(1) & SS(2) & Space(1) & SS(3) & Space(1) & SS(4) & Space(1) & SS(5) & Space(1) & SS(6))
-        Call StrData(1, b(0))
+        Call StrData(1, Trim("02" & Space(1) & SS(0) & Space(1) & SS(1) & Space(1) & SS(2) & Space(1) & SS(3) & Space(1) & SS(4) & Space(1) & SS(5) & Space(1) & SS(6)))
 
         Call StrData(2, "02")
 
@@ -83,9 +79,7 @@ Module Module1_UartAgreememt
 
         For I = 0 To 1584 Step 8
             a = "52 " + HEXss(I \ 256) + Space(1) + HEXss(I Mod 256) + Space(1) + "08"
-            d = 5 + I \ 8
-
-            Call StrData(d, a)
+            Call StrData(5 + I \ 8, a)
         Next
 
         Call StrData(205, "52 07 B0 08")
@@ -103,8 +97,8 @@ Module Module1_UartAgreememt
     ''' separated by one space; a final group of any other length returns without setting ComD(P).
     ''' </summary>
     Public Sub StrData(ByVal P As Integer, ByVal S As String)
-        Dim I, j, m, n As Integer
-        Dim s1, s2 As String
+        Dim I, m, n As Integer
+        Dim s1 As String
         s1 = Trim(S)
         m = -1
         Do

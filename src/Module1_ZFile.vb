@@ -10,7 +10,6 @@ Module Module1_ZFile
     ''' file is not found or cannot be read, or has too many lines for D.
     ''' </summary>
     Public Function DAT_Load(ByVal FileName As String, ByVal D() As String, ByRef N As Integer, ByVal Disp As Boolean, ByVal Savecode As Boolean) As Boolean
-        Dim L, L1, L2, s As String
         Try
             If Dir(FileName) = Nothing Then Return False
             Using objReader1 As New System.IO.StreamReader(FileName)
@@ -18,13 +17,8 @@ Module Module1_ZFile
                 Do
                     Tnow9 = My.Computer.Clock.TickCount
                     D(N) = objReader1.ReadLine()
-                    Try
-                    Catch ex As Exception
-
-                    End Try
                     N = N + 1
                 Loop Until D(N - 1) Is Nothing
-                objReader1.Close()
             End Using
             ' The loop also stores and counts the Nothing that marks end of file. For example, a
             ' 3-line file leaves N at 4 before this line and 3 after it.
@@ -42,11 +36,8 @@ Module Module1_ZFile
     ''' <param name="FileName"></param>
     ''' <returns></returns>
     Public Function File_Open(ByVal FileName As String) As Boolean
-        Dim STR_S() As String
-        Dim v, s, s2, s3 As String
-        Dim j, I, n As Integer
-        Dim Aa1 As Boolean
-        ReDim STR_S(1000)
+        Dim s As String
+        Dim j, I As Integer
         Runcode = DAT_Load(FileName, DAT, DATn, False, False)
         If Runcode = False Then
             Runss = LangStr(1220)
@@ -78,7 +69,7 @@ AB1:
 
     Public Sub FormDataLoad()
         Dim s As String
-        Dim I, j, L1, L2, i2 As Integer
+        Dim I, j, L1 As Integer
         s = Application.StartupPath & "\DataLoad.dat"
 
         Try
