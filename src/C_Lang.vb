@@ -37,7 +37,6 @@ Module C_Lang
             Case 1420 : s = {"写入完成", "Write complete"}
             Case 1421 : s = {"写入失败", "Write failed"}
             Case 1422 : s = {"密码错误", "Wrong password"}
-            Case 1429 : s = {"不适用", "N/A"}
             Case 1431 : s = {"中", "Mid"}
             Case 1432 : s = {"禁用", "Disabled"}
             Case 1433 : s = {"启用", "Enabled"}

@@ -16,62 +16,57 @@ Module G_ReadToLoad
             For ChanTagss = 0 To A.DGV.Rows.Count - 1
                 ' Grid row n maps to data row n + 4, so grid row 0 reads row 4 and grid row 9
                 ' reads row 13.
-                UHFMHZ = (ChanTagss + 1 + 3)
+                UHFMHZ = ChanTagss + 4
                 ' Offset 4 holds the first frequency and offset 8 the second, each as eight
                 ' characters built by FreqSS.
                 HEXssF = FreqSS(UHFMHZ, 4)
                 HEXssM = FreqSS(UHFMHZ, 8)
 
-                Select Case 0
+                ' All F or all zero marks an empty channel. The blank column 1 then clears
+                ' and locks the whole row below.
+                If HEXssF = "FFFFFFFF" Or HEXssF = "00000000" Then
 
-                    Case 0
-                        ' All F or all zero marks an empty channel. The blank column 1 then clears
-                        ' and locks the whole row below.
-                        If HEXssF = "FFFFFFFF" Or HEXssF = "00000000" Then
+                    .DGV.Item(1, ChanTagss).Value = Nothing
+                Else
+                    .ComboBox14.Items.Add(ChanTagss + 1)
+                    ' Val reads the characters as decimal, so "14652500" / 100000 gives
+                    ' 146.525.
+                    Dim SSFREQ As Single = Val(HEXssF) / 100000
+                    ' The bounds are exclusive. Out of range, ComboBox1 is stepped through
+                    ' every index and left on Com1Max - 1.
+                    If ((SSFREQ > RXFQMin) And (SSFREQ < RXFQMax)) Then
+                    Else
+                        For x As Integer = 0 To (Com1Max - 1)
+                            .ComboBox1.SelectedIndex = x
+                        Next
+                    End If
 
-                            .DGV.Item(1, ChanTagss).Value = Nothing
-                        Else
-                            .ComboBox14.Items.Add(ChanTagss + 1)
-                            ' Val reads the characters as decimal, so "14652500" / 100000 gives
-                            ' 146.525.
-                            Dim SSFREQ As Single = Val(HEXssF) / 100000
-                            ' The bounds are exclusive. Out of range, ComboBox1 is stepped through
-                            ' every index and left on Com1Max - 1.
-                            If ((SSFREQ > RXFQMin) And (SSFREQ < RXFQMax)) Then
-                            Else
-                                For x As Integer = 0 To (Com1Max - 1)
-                                    .ComboBox1.SelectedIndex = x
-                                Next
-                            End If
+                    .DGV.Item(1, ChanTagss).Value = Val(HEXssF) / 100000
+                End If
+                ' The second frequency is left blank when it is all F or equal to the
+                ' first.
+                If HEXssM = "FFFFFFFF" Or (HEXssM = HEXssF) Then
+                    .DGV.Item(3, ChanTagss).Value = Nothing
+                    .DGV.Item(3, ChanTagss).ReadOnly = True
+                Else
+                    ' Only all F skips the offset step. An all-zero first frequency still
+                    ' reaches it.
+                    If HEXssF = "FFFFFFFF" Then GoTo GGG
+                    ' The low two bits of byte 15 pick the mode: 0 and 2 add, 1 subtracts,
+                    ' and 3 keeps the stored value. In mode 1, "14652500" and "00500000"
+                    ' give 14152500, shown as 141.525.
+                    Select Case (ReadData(UHFMHZ, 15) And 3)
+                        Case 0
 
-                            .DGV.Item(1, ChanTagss).Value = Val(HEXssF) / 100000
-                        End If
-                        ' The second frequency is left blank when it is all F or equal to the
-                        ' first.
-                        If HEXssM = "FFFFFFFF" Or (HEXssM = HEXssF) Then
-                            .DGV.Item(3, ChanTagss).Value = Nothing
-                            .DGV.Item(3, ChanTagss).ReadOnly = True
-                        Else
-                            ' Only all F skips the offset step. An all-zero first frequency still
-                            ' reaches it.
-                            If HEXssF = "FFFFFFFF" Then GoTo GGG
-                            ' The low two bits of byte 15 pick the mode: 0 and 2 add, 1 subtracts,
-                            ' and 3 keeps the stored value. In mode 1, "14652500" and "00500000"
-                            ' give 14152500, shown as 141.525.
-                            Select Case (ReadData(UHFMHZ, 15) And 3)
-                                Case 0
-
-                                    HEXssM = CInt(HEXssF) + CInt(HEXssM)
-                                Case 1
-                                    HEXssM = CInt(HEXssF) - CInt(HEXssM)
-                                Case 2
-                                    HEXssM = CInt(HEXssF) + CInt(HEXssM)
-                            End Select
-                            .DGV.Item(3, ChanTagss).Value = Val(HEXssM) / 100000
-                        End If
+                            HEXssM = CInt(HEXssF) + CInt(HEXssM)
+                        Case 1
+                            HEXssM = CInt(HEXssF) - CInt(HEXssM)
+                        Case 2
+                            HEXssM = CInt(HEXssF) + CInt(HEXssM)
+                    End Select
+                    .DGV.Item(3, ChanTagss).Value = Val(HEXssM) / 100000
+                End If
 GGG:
-                    Case 1
-                End Select
 
 
                 If .DGV.Item(1, ChanTagss).Value = Nothing Then
@@ -82,21 +77,14 @@ GGG:
                         .DGV.Item(colIndex, ChanTagss).ReadOnly = True
                     Next
                 Else
-                    Select Case 0
-                        Case 0
-                            .DGV.Item(2, ChanTagss).Value = DataToCTCDCS(0, UHFMHZ, ReadData(UHFMHZ, 13))
+                    .DGV.Item(2, ChanTagss).Value = DataToCTCDCS(0, UHFMHZ, ReadData(UHFMHZ, 13))
 
-                            ' Column 4 is only decoded when column 3 holds a value.
-                            If .DGV.Item(3, ChanTagss).Value = Nothing Then
-                                .DGV.Item(4, ChanTagss).Value = Nothing
-                            Else
-                                .DGV.Item(4, ChanTagss).Value = DataToCTCDCS(1, UHFMHZ, ReadData(UHFMHZ, 14))
-                            End If
-                        Case 1
-                            .DGV.Item(2, ChanTagss).Value = LangStr(1429)
-                            .DGV.Item(4, ChanTagss).Value = LangStr(1429)
-
-                    End Select
+                    ' Column 4 is only decoded when column 3 holds a value.
+                    If .DGV.Item(3, ChanTagss).Value = Nothing Then
+                        .DGV.Item(4, ChanTagss).Value = Nothing
+                    Else
+                        .DGV.Item(4, ChanTagss).Value = DataToCTCDCS(1, UHFMHZ, ReadData(UHFMHZ, 14))
+                    End If
 
                     ' The flags in byte 15 map as follows: bit 3 to column 5, bit 4 to 6, bit 5 to
                     ' 7, bit 6 to 8, bit 2 to 9 and bit 7 to 10. Bits 0 and 1 are the mode above.
@@ -180,18 +168,18 @@ GGG:
                 ' Unlike the others, this Catch leaves the stored nibble unchanged.
                 .ComboBox15.SelectedIndex = 0
             End Try
-            .CheckBox1.Checked = If((ReadData(&HD3, 5) And 64) = 0, False, True)
+            .CheckBox1.Checked = (ReadData(&HD3, 5) And 64) <> 0
             ' The sense is inverted: checked when bit 4 is clear.
-            .CheckBox2.Checked = If((ReadData(&HD3, 5) And &H10) = 16, False, True)
-            .CheckBox3.Checked = If((ReadData(&HD3, 5) And 8) = 0, False, True)
+            .CheckBox2.Checked = (ReadData(&HD3, 5) And &H10) <> 16
+            .CheckBox3.Checked = (ReadData(&HD3, 5) And 8) <> 0
 
-            .CheckBox4.Checked = If((ReadData(&HD3, 6) And 8) = 0, False, True)
+            .CheckBox4.Checked = (ReadData(&HD3, 6) And 8) <> 0
 
-            .CheckBox6.Checked = If((ReadData(&HD3, 5) And &H20) = 0, False, True)
+            .CheckBox6.Checked = (ReadData(&HD3, 5) And &H20) <> 0
 
-            .CheckBox7.Checked = If((ReadData(&HD3, 6) And 4) = 0, False, True)
+            .CheckBox7.Checked = (ReadData(&HD3, 6) And 4) <> 0
 
-            .CheckBox8.Checked = If((ReadData(&HD3, 9) And 1) = 0, False, True)
+            .CheckBox8.Checked = (ReadData(&HD3, 9) And 1) <> 0
 
             Try
                 ' Codes 0 and 2 to 6 map to indexes 0 to 5. Code 1 or 7 to 15 matches no Case,

@@ -8,7 +8,7 @@ Module H_ReadFQData
         AFRW.PG.Maximum = B - A + 1 - 28
         ADD1 = 0
 
-        For addr = 3 To (217 - 2)
+        For addr = 3 To 215
             ' Each row is a 16-byte block counted from row 3: addr 10 gives 112, sent as high byte
             ' 0 and low byte 112.
             ADD1 = (addr - 3) * 16

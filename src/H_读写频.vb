@@ -3,7 +3,6 @@ Module H_读写频
     ''' RorW False writes rows 3 to &amp;HF3, and True reads them.
     ''' </summary>
     Public Sub Read_Comport(RorW As Boolean)
-        Dim ChecksumL As Boolean = True
         Dim PASSSC As Boolean = False
         Get_PortName()
         If Not COMopen(True) Then
@@ -20,8 +19,7 @@ Module H_读写频
         ' The return value is ignored; only PassWordFlag decides what follows.
         SendStart1()
         Select Case PassWordFlag
-            ' ChecksumL is always True, so this Case passes a correct password on.
-            Case ChecksumL
+            Case True
             Case False
                 MsgBox(LangStr(1422))
                 AFRW.Close()
@@ -35,11 +33,10 @@ Module H_读写频
 
             Select Case RorW
 
-                ' Boolean False matches 0.
-                Case 0
+                Case False
                     If WriteData(&H3, &HF3) Then MMsgBox.FormMsgBox(ProgName, 2, LangStr(1420), 300, 160) Else MMsgBox.FormMsgBox(ProgName, 2, LangStr(1421), 300, 160)
                     AFRW.Close()
-                Case ChecksumL
+                Case True
                     If ReadFQData(&H3, &HF3) Then
                         ' Only rows 3 to &HD7 are copied. Rows above &HD7 keep their previous
                         ' ReadData.

@@ -31,9 +31,9 @@ Module Z_SUB
         Dim H As String
 
         If num < 16 Then
-            H = Replace("0" & Hex(num), " ", "")
+            H = "0" & Hex(num)
         Else
-            H = Replace(Hex(num), " ", "")
+            H = Hex(num)
         End If
         NUMtoHEX = H
 
@@ -1000,7 +1000,7 @@ Module Z_SUB
         ' to 116.1, or the two bytes cannot hold it.
         I = CInt(Val(S) * 10) - 650
         If I > 255 Then
-            I = CInt(Val(S) * 10) - 650 - 256
+            I -= 256
             ReadData(L, 5 + (N1 * 2)) = I
         Else
             ReadData(L, 4 + (N1 * 2)) = 0
