@@ -51,7 +51,7 @@ Module G_ReadToLoad
                 Else
                     ' Only all F skips the offset step. An all-zero first frequency still
                     ' reaches it.
-                    If HEXssF = "FFFFFFFF" Then GoTo GGG
+                    If HEXssF = "FFFFFFFF" Then GoTo OffsetDone
                     ' The low two bits of byte 15 pick the mode: 0 and 2 add, 1 subtracts,
                     ' and 3 keeps the stored value. In mode 1, "14652500" and "00500000"
                     ' give 14152500, shown as 141.525.
@@ -66,7 +66,7 @@ Module G_ReadToLoad
                     End Select
                     .DGV.Item(3, ChanTagss).Value = Val(HEXssM) / 100000
                 End If
-GGG:
+OffsetDone:
 
 
                 If .DGV.Item(1, ChanTagss).Value = Nothing Then
@@ -280,7 +280,7 @@ GGG:
                 .TextBox6.Text = Nothing
 
             Else
-                If HEXssF = "FFFFFFFF" Then GoTo GG
+                If HEXssF = "FFFFFFFF" Then GoTo Row3OffsetDone
                 Select Case (ReadData(&H3, 15) And 3)
                     Case 0
 
@@ -293,7 +293,7 @@ GGG:
                 ' "N5" gives five decimals, so 146.525 shows as "146.52500", with the "." that Val reads.
                 .TextBox6.Text = (Val(HEXssM) / 100000).ToString("N5", Globalization.CultureInfo.InvariantCulture)
             End If
-GG:
+Row3OffsetDone:
 
 
             ' An empty row 3 gets defaults. TextBox6 copies TextBox5, so ComboBox18 is still

@@ -1,7 +1,7 @@
 Module H_SendStart
 
     ''' <summary>
-    ''' The three exchanges must run in order. The first failure jumps to AAAA and returns False
+    ''' The three exchanges must run in order. The first failure jumps to Done and returns False
     ''' with PassWordFlag False.
     ''' </summary>
     Function SendStart1() As Boolean
@@ -11,15 +11,15 @@ Module H_SendStart
 
             If Not SCsend1(TX2, 1, RwLatency, RWCycles, 8, "4B") Then
                 Runss = "02 返回失败" & RRss & " ,[" & TT1 & "]"
-                GoTo AAAA
+                GoTo Done
             End If
             If Not SCsend1(TX6, 1, RwLatency, RWCycles, 1, "06") Then
                 Runss = "命令失败 " & RRss
-                GoTo AAAA
+                GoTo Done
             End If
             If Not SCsend1(TX5, 4, RwLatency + 40, RWCycles, 20, "") Then
                 Runss = "52 0D 20 10 返回失败 " & RRss
-                GoTo AAAA
+                GoTo Done
             End If
             Dim passworkRead As String = ""
             ' The password is RR entries 10 to 15, passed through MCodeREAD with spaces removed.
@@ -40,7 +40,7 @@ Module H_SendStart
         Catch ex As Exception
             Runcode = False
         End Try
-AAAA:
+Done:
         Return Runcode
     End Function
 

@@ -3,7 +3,7 @@ Module H_读写频
     ''' RorW False writes rows 3 to &amp;HF3, and True reads them.
     ''' </summary>
     Public Sub Read_Comport(RorW As Boolean)
-        Dim PASSSC As Boolean = False
+        Dim Connected As Boolean = False
         Get_PortName()
         If Not COMopen(True) Then
             Acom.ShowDialog()
@@ -11,11 +11,11 @@ Module H_读写频
         End If
         TnowRW = My.Computer.Clock.TickCount '开始时间
         If Not Connect1() Then
-            GoTo D7
+            GoTo Done
         End If
-        ' PASSSC is set before the password check, so the message at D7 appears only when Connect1
-        ' failed.
-        PASSSC = True
+        ' Connected is set before the password check, so the message at Done appears only when
+        ' Connect1 failed.
+        Connected = True
         ' The return value is ignored; only PassWordFlag decides what follows.
         SendStart1()
         Select Case PassWordFlag
@@ -77,8 +77,8 @@ Module H_读写频
             A.SerialPort1.Close()
             AFRW.Button1.Enabled = True
         End Try
-D7:
-        If Not PASSSC Then
+Done:
+        If Not Connected Then
             MMsgBox.FormMsgBox(ProgName, 2, LangStr(1417), 300, 160)
             AFRW.Button1.Enabled = True
             AFRW.Button1.Focus()

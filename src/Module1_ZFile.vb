@@ -41,13 +41,13 @@ Module Module1_ZFile
         Runcode = DAT_Load(FileName, DAT, DATn, False, False)
         If Runcode = False Then
             Runss = LangStr(1220)
-            GoTo AB1
+            GoTo Failed
         End If
         ' The first line must be the header name in square brackets, compared without regard to
         ' case.
         If DAT(0) Is Nothing OrElse DAT(0).ToUpper <> ("[" & DatFirstName & "]").ToUpper Then
             Runss = LangStr(1219)
-            GoTo AB1
+            GoTo Failed
         End If
         Try
             For I = 1 To DATn - 1
@@ -61,7 +61,7 @@ Module Module1_ZFile
         Catch
 
         End Try
-AB1:
+Failed:
         MMsgBox.FormMsgBox(ProgName, 12, Runss, 300, 160)
         Forminit = False
         Return False
