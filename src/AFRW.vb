@@ -5,6 +5,6 @@ Public Class AFRW
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Button1.Enabled = False
-        Read_Comport(ReadOrWrite = "Read")
+        ReadWrite_Comport(ReadOrWrite = "Read")
     End Sub
 End Class

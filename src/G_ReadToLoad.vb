@@ -8,27 +8,27 @@ Module G_ReadToLoad
     Public Sub ReadToLoad()
         ' Forminit stays True for the whole load and is cleared only at the end.
         Forminit = True
-        Dim ChanTagss, UHFMHZ, I, colIndex As Integer
+        Dim ChanRow, L, I, colIndex As Integer
         Dim HEXssF, HEXssM As String
         Dim DataNum As Byte
         With A
             .ComboBox14.Items.Clear()
-            For ChanTagss = 0 To A.DGV.Rows.Count - 1
+            For ChanRow = 0 To A.DGV.Rows.Count - 1
                 ' Grid row n maps to data row n + 4, so grid row 0 reads row 4 and grid row 9
                 ' reads row 13.
-                UHFMHZ = ChanTagss + 4
+                L = ChanRow + 4
                 ' Offset 4 holds the first frequency and offset 8 the second, each as eight
                 ' characters built by FreqSS.
-                HEXssF = FreqSS(UHFMHZ, 4)
-                HEXssM = FreqSS(UHFMHZ, 8)
+                HEXssF = FreqSS(L, 4)
+                HEXssM = FreqSS(L, 8)
 
                 ' All F or all zero marks an empty channel. The blank column 1 then clears
                 ' and locks the whole row below.
                 If HEXssF = "FFFFFFFF" Or HEXssF = "00000000" Then
 
-                    .DGV.Item(1, ChanTagss).Value = Nothing
+                    .DGV.Item(1, ChanRow).Value = Nothing
                 Else
-                    .ComboBox14.Items.Add(ChanTagss + 1)
+                    .ComboBox14.Items.Add(ChanRow + 1)
                     ' Val reads the characters as decimal, so "14652500" / 100000 gives
                     ' 146.525.
                     Dim SSFREQ As Single = Val(HEXssF) / 100000
@@ -41,13 +41,13 @@ Module G_ReadToLoad
                         Next
                     End If
 
-                    .DGV.Item(1, ChanTagss).Value = Val(HEXssF) / 100000
+                    .DGV.Item(1, ChanRow).Value = Val(HEXssF) / 100000
                 End If
                 ' The second frequency is left blank when it is all F or equal to the
                 ' first.
                 If HEXssM = "FFFFFFFF" Or (HEXssM = HEXssF) Then
-                    .DGV.Item(3, ChanTagss).Value = Nothing
-                    .DGV.Item(3, ChanTagss).ReadOnly = True
+                    .DGV.Item(3, ChanRow).Value = Nothing
+                    .DGV.Item(3, ChanRow).ReadOnly = True
                 Else
                     ' Only all F skips the offset step. An all-zero first frequency still
                     ' reaches it.
@@ -55,7 +55,7 @@ Module G_ReadToLoad
                     ' The low two bits of byte 15 pick the mode: 0 and 2 add, 1 subtracts,
                     ' and 3 keeps the stored value. In mode 1, "14652500" and "00500000"
                     ' give 14152500, shown as 141.525.
-                    Select Case (ReadData(UHFMHZ, 15) And 3)
+                    Select Case (ReadData(L, 15) And 3)
                         Case 0
 
                             HEXssM = CInt(HEXssF) + CInt(HEXssM)
@@ -64,51 +64,51 @@ Module G_ReadToLoad
                         Case 2
                             HEXssM = CInt(HEXssF) + CInt(HEXssM)
                     End Select
-                    .DGV.Item(3, ChanTagss).Value = Val(HEXssM) / 100000
+                    .DGV.Item(3, ChanRow).Value = Val(HEXssM) / 100000
                 End If
 OffsetDone:
 
 
-                If .DGV.Item(1, ChanTagss).Value = Nothing Then
+                If .DGV.Item(1, ChanRow).Value = Nothing Then
 
                     ' An empty channel clears and locks every column from 2 onward.
                     For colIndex = 2 To (A.DGV.ColumnCount - 1)
-                        .DGV.Item(colIndex, ChanTagss).Value = Nothing
-                        .DGV.Item(colIndex, ChanTagss).ReadOnly = True
+                        .DGV.Item(colIndex, ChanRow).Value = Nothing
+                        .DGV.Item(colIndex, ChanRow).ReadOnly = True
                     Next
                 Else
-                    .DGV.Item(2, ChanTagss).Value = DataToCTCDCS(0, UHFMHZ, ReadData(UHFMHZ, 13))
+                    .DGV.Item(2, ChanRow).Value = DataToCTCDCS(0, L, ReadData(L, 13))
 
                     ' Column 4 is only decoded when column 3 holds a value.
-                    If .DGV.Item(3, ChanTagss).Value = Nothing Then
-                        .DGV.Item(4, ChanTagss).Value = Nothing
+                    If .DGV.Item(3, ChanRow).Value = Nothing Then
+                        .DGV.Item(4, ChanRow).Value = Nothing
                     Else
-                        .DGV.Item(4, ChanTagss).Value = DataToCTCDCS(1, UHFMHZ, ReadData(UHFMHZ, 14))
+                        .DGV.Item(4, ChanRow).Value = DataToCTCDCS(1, L, ReadData(L, 14))
                     End If
 
                     ' The flags in byte 15 map as follows: bit 3 to column 5, bit 4 to 6, bit 5 to
                     ' 7, bit 6 to 8, bit 2 to 9 and bit 7 to 10. Bits 0 and 1 are the mode above.
                     ' Dividing each mask by its bit gives item index 0 or 1, so &H28 selects item
                     ' 1 in columns 5 and 7.
-                    DataNum = ReadData(UHFMHZ, 15)
-                    .DGV.Item(5, ChanTagss).Value = .Column5.Items(((DataNum And 8) / 8))
-                    .DGV.Item(6, ChanTagss).Value = .Column6.Items(((DataNum And 16) / 16))
-                    .DGV.Item(7, ChanTagss).Value = .Column7.Items(((DataNum And 32) / 32))
-                    .DGV.Item(8, ChanTagss).Value = .Column8.Items(((DataNum And 64) / 64))
-                    .DGV.Item(9, ChanTagss).Value = .Column9.Items(((DataNum And 4) / 4))
-                    .DGV.Item(10, ChanTagss).Value = .Column10.Items(((DataNum And 128) / 128))
-                    .DGV.Item(11, ChanTagss).Value = .Column11.Items(((ReadData(UHFMHZ, 12) And 8) / 8))
-                    .DGV.Item(12, ChanTagss).Value = DataToName(ChanTagss)
+                    DataNum = ReadData(L, 15)
+                    .DGV.Item(5, ChanRow).Value = .Column5.Items(((DataNum And 8) / 8))
+                    .DGV.Item(6, ChanRow).Value = .Column6.Items(((DataNum And 16) / 16))
+                    .DGV.Item(7, ChanRow).Value = .Column7.Items(((DataNum And 32) / 32))
+                    .DGV.Item(8, ChanRow).Value = .Column8.Items(((DataNum And 64) / 64))
+                    .DGV.Item(9, ChanRow).Value = .Column9.Items(((DataNum And 4) / 4))
+                    .DGV.Item(10, ChanRow).Value = .Column10.Items(((DataNum And 128) / 128))
+                    .DGV.Item(11, ChanRow).Value = .Column11.Items(((ReadData(L, 12) And 8) / 8))
+                    .DGV.Item(12, ChanRow).Value = DataToName(ChanRow)
 
                     ' This also unlocks column 3, undoing the lock set above for any non-empty
                     ' row. Column 4 stays as it is only when column 3 is blank and column 5 has a
                     ' value.
                     For colIndex = 2 To (.DGV.Columns.Count - 1)
-                        If (.DGV.Item(3, ChanTagss).Value = Nothing) And (.DGV.Item(5, ChanTagss).Value IsNot Nothing) And (colIndex = 4) Then
+                        If (.DGV.Item(3, ChanRow).Value = Nothing) And (.DGV.Item(5, ChanRow).Value IsNot Nothing) And (colIndex = 4) Then
                             Continue For
                         Else
-                            .DGV.Item(colIndex, ChanTagss).ReadOnly = False
-                            .DGV.Rows(ChanTagss).Cells(colIndex).Style.BackColor = Color.White
+                            .DGV.Item(colIndex, ChanRow).ReadOnly = False
+                            .DGV.Rows(ChanRow).Cells(colIndex).Style.BackColor = Color.White
                         End If
                     Next
                 End If
@@ -358,13 +358,13 @@ Row3OffsetDone:
     ''' </summary>
     Public Function FreqSS(L As Integer, P As Integer) As String
         'L 行 P 列
-        Dim HEXss As String = ""
+        Dim s As String = ""
         Try
-            HEXss = (NUMtoHEX(ReadData(L, (P + 3))) + NUMtoHEX(ReadData(L, (P + 2))) + NUMtoHEX(ReadData(L, (P + 1))) + NUMtoHEX(ReadData(L, (P))))
+            s = (NUMtoHEX(ReadData(L, (P + 3))) + NUMtoHEX(ReadData(L, (P + 2))) + NUMtoHEX(ReadData(L, (P + 1))) + NUMtoHEX(ReadData(L, (P))))
         Catch ex As Exception
 
         End Try
-        Return HEXss
+        Return s
 
     End Function
     ''' <summary>

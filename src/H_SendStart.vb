@@ -21,17 +21,17 @@ Module H_SendStart
                 Runss = "52 0D 20 10 返回失败 " & RRss
                 GoTo Done
             End If
-            Dim passworkRead As String = ""
+            Dim passwordRead As String = ""
             ' The password is RR entries 10 to 15, passed through MCodeREAD with spaces removed.
-            For iel = 10 To 15
-                passworkRead = Replace(passworkRead & MCodeREAD(RR(iel)), " ", "")
+            For I = 10 To 15
+                passwordRead = Replace(passwordRead & MCodeREAD(RR(I)), " ", "")
             Next
-            Module1_UartAgreememt.passwork = passworkRead
+            password = passwordRead
             ' Either SuperKey or the password read from the radio is accepted.
             Select Case A.TextBox1.Text
                 Case SuperKey
                     PassWordFlag = True
-                Case passworkRead
+                Case passwordRead
                     PassWordFlag = True
                 Case Else
                     PassWordFlag = False

@@ -2,7 +2,7 @@ Module H_读写频
     ''' <summary>
     ''' RorW False writes rows 3 to &amp;HF3, and True reads them.
     ''' </summary>
-    Public Sub Read_Comport(RorW As Boolean)
+    Public Sub ReadWrite_Comport(RorW As Boolean)
         Dim Connected As Boolean = False
         Get_PortName()
         If Not COMopen(True) Then

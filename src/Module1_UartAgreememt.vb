@@ -2,7 +2,7 @@ Imports System.IO.Ports
 
 Module Module1_UartAgreememt
     Public MSCOMMFlag As Boolean
-    Public passwork As String
+    Public password As String
     Public TIMEREAD As Long
     Public APt As RadioButton
     Public Sub UART_Init()
