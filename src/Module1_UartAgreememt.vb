@@ -31,23 +31,21 @@ Module Module1_UartAgreememt
         For Each Port As String In PortList
             For Each rb As RadioButton In Acom.GroupBox1.Controls
                 If rb.Text = Port Then
-                    With A
-                        '打开串口此串口可用
-                        Try
-                            If A.SerialPort1.IsOpen Then
-                                A.SerialPort1.Close()
-                            End If
-                            A.SerialPort1.PortName = Port
-                            rb.Enabled = True
-                            ' The port is opened and closed only as a test. A failure disables its
-                            ' button, and PortName is left as the last port tried.
-                            A.SerialPort1.Open()
+                    '打开串口此串口可用
+                    Try
+                        If A.SerialPort1.IsOpen Then
                             A.SerialPort1.Close()
+                        End If
+                        A.SerialPort1.PortName = Port
+                        rb.Enabled = True
+                        ' The port is opened and closed only as a test. A failure disables its
+                        ' button, and PortName is left as the last port tried.
+                        A.SerialPort1.Open()
+                        A.SerialPort1.Close()
 
-                        Catch ex As Exception
-                            rb.Enabled = False
-                        End Try
-                    End With
+                    Catch ex As Exception
+                        rb.Enabled = False
+                    End Try
                 End If
             Next
         Next

@@ -1,7 +1,7 @@
 Imports System.IO.Ports
 
 Module Uart
-    'COM****OPEN
+    ' Open the COM Port
     Public Function COMopen(ByVal disp As Boolean) As Boolean
         With A.SerialPort1
             Try

@@ -1026,14 +1026,14 @@ Module Z_SUB
         a = ReadData(L, 4 + (N1 * 2))
         B = ReadData(L, 5 + (N1 * 2))
 
-        s = a * 256 + B
+        Dim V As Integer = a * 256 + B
 
         ' 431 is the empty-slot mark written by FMFreqToData for blank text.
-        If Val(s) = 431 Then Return Nothing
+        If V = 431 Then Return Nothing
 
         ' This reverses the stored value. For example 337 gives (337 + 650) / 10 = 98.7. "N1"
         ' always shows one decimal, with the "." that FMFreqToData's Val reads.
-        C = CInt(Val(s) + 650) / 10
+        C = (V + 650) / 10
         s = C.ToString("N1", Globalization.CultureInfo.InvariantCulture)
 
         Return s
